@@ -1,0 +1,49 @@
+Partial Class PBEditorMainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Foot_Static_Button1 As CButtonLib.CButton
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents Global_Numeric_picID As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Device_Button_Save As CButtonLib.CButton
+    Friend WithEvents Global_label_picID As System.Windows.Forms.Label
+    Friend WithEvents Pedal_Button_DynToStatic As CButtonLib.CButton
+    Friend WithEvents Patch_Button_Pup As CButtonLib.CButton
+    Friend WithEvents Patch_Button_Pdown As CButtonLib.CButton
+    Friend WithEvents PatchStep_Button_Pdown As CButtonLib.CButton
+    Friend WithEvents PatchStep_Button_Pup As CButtonLib.CButton
+    Friend WithEvents Pedal_Button_Pdown As CButtonLib.CButton
+    Friend WithEvents Pedal_Button_Pup As CButtonLib.CButton
+    Friend WithEvents Pedal_CheckBox_MoveSettingsAswell As System.Windows.Forms.CheckBox
+    Friend WithEvents Global_Button_Save As CButtonLib.CButton
+    Friend WithEvents Global_Button_Load As CButtonLib.CButton
+    Friend WithEvents SaveFileDialog2 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents OpenFileDialog2 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents Master_Button_Save As CButtonLib.CButton
+    Friend WithEvents Master_Label_Channel As System.Windows.Forms.Label
+    Friend WithEvents Master_Label_Title As System.Windows.Forms.Label
+    Friend WithEvents Master_ChannelBox As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Master_NameBox As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Button_Load As CButtonLib.CButton
+    Friend WithEvents Button_Progchange_Down As CButtonLib.CButton
+    Friend WithEvents Button_Progchange_Up As CButtonLib.CButton
+    Friend WithEvents Button_Control_Down As CButtonLib.CButton
+    Friend WithEvents Button_Control_Up As CButtonLib.CButton
+    Friend WithEvents Button_Valuemap_Down As CButtonLib.CButton
+    Friend WithEvents Button_Valuemap_Up As CButtonLib.CButton
+    Friend WithEvents Button_Cuelist_Down As CButtonLib.CButton
+    Friend WithEvents Button_Cuelist_Up As CButtonLib.CButton
+    Friend WithEvents Button_Cuelist_patchDown As CButtonLib.CButton
+    Friend WithEvents Button_Cuelist_patchUp As CButtonLib.CButton
+    Friend WithEvents PC_Foot_CheckBox_MoveSettingsAswell As System.Windows.Forms.CheckBox
+    Friend WithEvents CC_Pedal_CheckBox_MoveSettingsAswell As System.Windows.Forms.CheckBox
+    Friend WithEvents CC_Foot_CheckBox_MoveSettingsAswell As System.Windows.Forms.CheckBox
+    Friend WithEvents PC_Patch_CheckBox_MoveSettingsAswell As System.Windows.Forms.CheckBox
+    Friend WithEvents CC_Patch_CheckBox_MoveSettingsAswell As System.Windows.Forms.CheckBox
+    Friend WithEvents version_label As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Devie_VM_help_label As System.Windows.Forms.Label
+    Friend WithEvents Device_VM_assigned_label As System.Windows.Forms.Label
+    Friend WithEvents Foot_Button_AutoPC As CButtonLib.CButton
+End Class

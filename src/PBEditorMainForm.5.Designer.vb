@@ -1,0 +1,53 @@
+Partial Class PBEditorMainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Patch_PC_Button As CButtonLib.CButton
+    Friend WithEvents Cuelist_help_label As System.Windows.Forms.Label
+    Friend WithEvents Master_ActiveCuelist1_Label As System.Windows.Forms.Label
+    Friend WithEvents Master_ActiveCuelist2_Combo As System.Windows.Forms.ComboBox
+    Friend WithEvents Master_ActiveCuelist1_Combo As System.Windows.Forms.ComboBox
+    Friend WithEvents Master_ActiveCuelist2_Label As System.Windows.Forms.Label
+    Friend WithEvents Master_Send_Button As CButtonLib.CButton
+    Friend WithEvents Master_MIDI_ProgressBar As System.Windows.Forms.ProgressBar
+    Friend WithEvents MidiOut_ComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents MidiIn_ComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents Master_cancelUpload_Button As CButtonLib.CButton
+    Friend WithEvents display_timer As System.Windows.Forms.Timer
+    Friend WithEvents Master_Midi_uploadnote_label As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents TableLayoutPanel3 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents TableLayoutPanel4 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents MIDI_GroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents Global_Midi_useFB_checkbox As System.Windows.Forms.CheckBox
+    Friend WithEvents Master_pedalswap_group As System.Windows.Forms.GroupBox
+    Friend WithEvents FlowLayoutPanel3 As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents TabControl1 As Dotnetrix.Controls.TabControlEX
+    Friend WithEvents Device_TabControl As Dotnetrix.Controls.TabControlEX
+    Protected WithEvents TabMasterSettings As Dotnetrix.Controls.TabPageEX
+    Friend WithEvents TableLayoutPanel5 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Device_ButtonA1 As CButtonLib.CButton
+    Friend WithEvents Device_ButtonA2 As CButtonLib.CButton
+    Friend WithEvents Device_ButtonA3 As CButtonLib.CButton
+    Friend WithEvents Device_ButtonA4 As CButtonLib.CButton
+    Friend WithEvents Device_ButtonA5 As CButtonLib.CButton
+    Friend WithEvents Device_ButtonA6 As CButtonLib.CButton
+    Friend WithEvents Device_ButtonA7 As CButtonLib.CButton
+    Friend WithEvents TableLayoutPanel6 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents MIDI_Output_label As System.Windows.Forms.Label
+    Friend WithEvents Midi_In_Label As System.Windows.Forms.Label
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Patch_Button_enabled As CButtonLib.CButton
+    Friend WithEvents Relay_Button_NC As CButtonLib.CButton
+    Friend WithEvents Relay_Button_OFF As CButtonLib.CButton
+    Friend WithEvents Relay_Button_ON As CButtonLib.CButton
+    Friend WithEvents Relay_Button8 As CButtonLib.CButton
+    Friend WithEvents Relay_Button7 As CButtonLib.CButton
+    Friend WithEvents Relay_Button6 As CButtonLib.CButton
+    Friend WithEvents Relay_Button5 As CButtonLib.CButton
+    Friend WithEvents Relay_Button4 As CButtonLib.CButton
+    Friend WithEvents Relay_Button3 As CButtonLib.CButton
+    Friend WithEvents Relay_Button2 As CButtonLib.CButton
+    Friend WithEvents Relay_Button1 As CButtonLib.CButton
+    Friend WithEvents Patch_Matchnames_Button As CButtonLib.CButton
+    Friend WithEvents Master_PedalSwapNONE_Button As CButtonLib.CButton
+End Class
