@@ -27,11 +27,11 @@ Partial Public Class PBEditorMainForm
 #Region " Foot Pedal Stuff "
 
     ''' <summary>
-    ''' Foot_Static_Button3 appears only in this Click list, not in the MouseUp, MouseDown or
-    ''' MouseMove lists below, so it is clickable but takes no part in the mouse-driven drag
-    ''' handling.
+    ''' Every static footswitch button is in this Click list and in the MouseUp, MouseDown and
+    ''' MouseMove lists below, so each one can be selected and dragged.
     ''' </summary>
-    Private Sub Foot_Static_Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Foot_Static_Button10.Click, Foot_Static_Button9.Click, Foot_Static_Button2.Click, Foot_Static_Button3.Click, Foot_Static_Button1.Click
+    Private Sub Foot_Static_Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Foot_Static_Button10.Click, Foot_Static_Button9.Click, Foot_Static_Button2.Click, Foot_Static_Button3.Click, Foot_Static_Button1.Click, _
+        Foot_Static_Button4.Click, Foot_Static_Button5.Click, Foot_Static_Button6.Click, Foot_Static_Button7.Click, Foot_Static_Button8.Click, Foot_Static_Button11.Click, Foot_Static_Button12.Click, Foot_Static_Button13.Click, Foot_Static_Button14.Click, Foot_Static_Button15.Click, Foot_Static_Button16.Click
         Foot_Static_Button_Click(DirectCast(sender, CButtonLib.CButton), e)
     End Sub
 
@@ -39,15 +39,21 @@ Partial Public Class PBEditorMainForm
     ''' The up, down and move handlers are split so the helpers can track a press, the movement
     ''' while held, and the release in that order.
     ''' </summary>
-    Private Sub Foot_Static_Button10_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Foot_Static_Button10.MouseUp, Foot_Static_Button9.MouseUp, Foot_Static_Button2.MouseUp, Foot_Static_Button1.MouseUp
+    Private Sub Foot_Static_Button10_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Foot_Static_Button10.MouseUp, Foot_Static_Button9.MouseUp, Foot_Static_Button2.MouseUp, Foot_Static_Button1.MouseUp, _
+        Foot_Static_Button3.MouseUp, Foot_Static_Button4.MouseUp, Foot_Static_Button5.MouseUp, Foot_Static_Button6.MouseUp, Foot_Static_Button7.MouseUp, Foot_Static_Button8.MouseUp, Foot_Static_Button11.MouseUp, Foot_Static_Button12.MouseUp, Foot_Static_Button13.MouseUp, Foot_Static_Button14.MouseUp, Foot_Static_Button15.MouseUp, Foot_Static_Button16.MouseUp, _
+        Foot_Banked_Button1.MouseUp, Foot_Banked_Button2.MouseUp, Foot_Banked_Button3.MouseUp, Foot_Banked_Button4.MouseUp, Foot_Banked_Button5.MouseUp, Foot_Banked_Button6.MouseUp, Foot_Banked_Button7.MouseUp, Foot_Banked_Button8.MouseUp, Foot_Banked_Button9.MouseUp, Foot_Banked_Button10.MouseUp, Foot_Banked_Button11.MouseUp, Foot_Banked_Button12.MouseUp, Foot_Banked_Button13.MouseUp, Foot_Banked_Button14.MouseUp, Foot_Banked_Button15.MouseUp, Foot_Banked_Button16.MouseUp
         Foot_Button_up(DirectCast(sender, CButtonLib.CButton), e)
     End Sub
 
-    Private Sub Foot_Static_Button10_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Foot_Static_Button10.MouseDown, Foot_Static_Button9.MouseDown, Foot_Static_Button2.MouseDown, Foot_Static_Button1.MouseDown
+    Private Sub Foot_Static_Button10_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Foot_Static_Button10.MouseDown, Foot_Static_Button9.MouseDown, Foot_Static_Button2.MouseDown, Foot_Static_Button1.MouseDown, _
+        Foot_Static_Button3.MouseDown, Foot_Static_Button4.MouseDown, Foot_Static_Button5.MouseDown, Foot_Static_Button6.MouseDown, Foot_Static_Button7.MouseDown, Foot_Static_Button8.MouseDown, Foot_Static_Button11.MouseDown, Foot_Static_Button12.MouseDown, Foot_Static_Button13.MouseDown, Foot_Static_Button14.MouseDown, Foot_Static_Button15.MouseDown, Foot_Static_Button16.MouseDown, _
+        Foot_Banked_Button1.MouseDown, Foot_Banked_Button2.MouseDown, Foot_Banked_Button3.MouseDown, Foot_Banked_Button4.MouseDown, Foot_Banked_Button5.MouseDown, Foot_Banked_Button6.MouseDown, Foot_Banked_Button7.MouseDown, Foot_Banked_Button8.MouseDown, Foot_Banked_Button9.MouseDown, Foot_Banked_Button10.MouseDown, Foot_Banked_Button11.MouseDown, Foot_Banked_Button12.MouseDown, Foot_Banked_Button13.MouseDown, Foot_Banked_Button14.MouseDown, Foot_Banked_Button15.MouseDown, Foot_Banked_Button16.MouseDown
         Foot_Button_down(DirectCast(sender, CButtonLib.CButton), e)
     End Sub
 
-    Private Sub Foot_Static_Button10_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Foot_Static_Button10.MouseMove, Foot_Static_Button9.MouseMove, Foot_Static_Button2.MouseMove, Foot_Static_Button1.MouseMove
+    Private Sub Foot_Static_Button10_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Foot_Static_Button10.MouseMove, Foot_Static_Button9.MouseMove, Foot_Static_Button2.MouseMove, Foot_Static_Button1.MouseMove, _
+        Foot_Static_Button3.MouseMove, Foot_Static_Button4.MouseMove, Foot_Static_Button5.MouseMove, Foot_Static_Button6.MouseMove, Foot_Static_Button7.MouseMove, Foot_Static_Button8.MouseMove, Foot_Static_Button11.MouseMove, Foot_Static_Button12.MouseMove, Foot_Static_Button13.MouseMove, Foot_Static_Button14.MouseMove, Foot_Static_Button15.MouseMove, Foot_Static_Button16.MouseMove, _
+        Foot_Banked_Button1.MouseMove, Foot_Banked_Button2.MouseMove, Foot_Banked_Button3.MouseMove, Foot_Banked_Button4.MouseMove, Foot_Banked_Button5.MouseMove, Foot_Banked_Button6.MouseMove, Foot_Banked_Button7.MouseMove, Foot_Banked_Button8.MouseMove, Foot_Banked_Button9.MouseMove, Foot_Banked_Button10.MouseMove, Foot_Banked_Button11.MouseMove, Foot_Banked_Button12.MouseMove, Foot_Banked_Button13.MouseMove, Foot_Banked_Button14.MouseMove, Foot_Banked_Button15.MouseMove, Foot_Banked_Button16.MouseMove
         Foot_Button_Drag(DirectCast(sender, CButtonLib.CButton), e)
     End Sub
 
@@ -61,7 +67,8 @@ Partial Public Class PBEditorMainForm
     ''' Runs on KeyDown, before the key reaches the box, so the shared validator can inspect or
     ''' suppress the keystroke through e.
     ''' </summary>
-    Private Sub Master_NameBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Master_NameBox.KeyDown
+    Private Sub Master_NameBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Master_NameBox.KeyDown, _
+        Cuelist_TextBox_Name.KeyDown, Device_Box_CC_Name.KeyDown, Device_Box_PC_Name.KeyDown, Device_Box_VM_Name.KeyDown, Device_TextBox_Title.KeyDown, PatchName_TextBox.KeyDown
         validate_16char_textbox_input(DirectCast(sender, System.Windows.Forms.MaskedTextBox), e)
     End Sub
 
@@ -73,7 +80,7 @@ Partial Public Class PBEditorMainForm
     ''' DirectCast throws InvalidCastException if any handled control is not a CButton, so every
     ''' control added to this list must be one.
     ''' </summary>
-    Private Sub Device_ButtonA1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Device_ButtonA1.Click, Device_ButtonA1.Click, Device_ButtonA2.Click, Device_ButtonA3.Click, Device_ButtonA4.Click, Device_ButtonA5.Click, _
+    Private Sub Device_ButtonA1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Device_ButtonA1.Click, Device_ButtonA2.Click, Device_ButtonA3.Click, Device_ButtonA4.Click, Device_ButtonA5.Click, _
       Device_ButtonA6.Click, Device_ButtonA7.Click
         Device_Button_Click(DirectCast(sender, CButtonLib.CButton), e)
     End Sub

@@ -203,7 +203,7 @@ Partial Public Class PBEditorMainForm
     End Sub
 
     ' When a Foot-button is pressed...
-    Private Sub Pedal_Button_mousedown(ByVal sender As CButtonLib.CButton, ByVal e As System.EventArgs) Handles Pedal_Button1.MouseDown, Pedal_Button2.MouseDown, Pedal_Button3.MouseDown, Pedal_Button4.MouseDown, Pedal_Button5.MouseDown, Pedal_Button6.MouseDown, Pedal_Button7.MouseDown, Pedal_Button8.MouseDown
+    Private Sub Pedal_Button_mousedown(ByVal sender As CButtonLib.CButton, ByVal e As System.EventArgs)
         ' currentPedal is set before the drag starts. Pedal_Button_dragdrop compares it with the
         ' target's Tag to find the source pedal.
         currentPedal = sender.Tag
@@ -213,7 +213,7 @@ Partial Public Class PBEditorMainForm
         sender.DoDragDrop(BS_Master.pedal(sender.Tag), DragDropEffects.Move)
     End Sub
 
-    Private Sub Pedal_Button_dragenter(ByVal sender As CButtonLib.CButton, ByVal e As System.Windows.Forms.DragEventArgs) Handles Pedal_Button1.DragEnter, Pedal_Button2.DragEnter, Pedal_Button3.DragEnter, Pedal_Button4.DragEnter, Pedal_Button5.DragEnter, Pedal_Button6.DragEnter, Pedal_Button7.DragEnter, Pedal_Button8.DragEnter
+    Private Sub Pedal_Button_dragenter(ByVal sender As CButtonLib.CButton, ByVal e As System.Windows.Forms.DragEventArgs)
         ' Only drags that carry an AIN_pedal are accepted. The button under the cursor is
         ' highlighted to mark where the drop would land.
         If e.Data.GetDataPresent(GetType(PBObjects.AIN_pedal)) Then
@@ -233,11 +233,11 @@ Partial Public Class PBEditorMainForm
         End If
     End Sub
 
-    Private Sub Pedal_Button_dragleave(ByVal sender As CButtonLib.CButton, ByVal e As System.Windows.Forms.DragEventArgs) Handles Pedal_Button1.DragLeave, Pedal_Button2.DragLeave, Pedal_Button3.DragLeave, Pedal_Button4.DragLeave, Pedal_Button5.DragLeave, Pedal_Button6.DragLeave, Pedal_Button7.DragLeave, Pedal_Button8.DragLeave
+    Private Sub Pedal_Button_dragleave(ByVal sender As CButtonLib.CButton, ByVal e As System.Windows.Forms.DragEventArgs)
 
     End Sub
 
-    Private Sub Pedal_Button_dragdrop(ByVal sender As CButtonLib.CButton, ByVal e As System.Windows.Forms.DragEventArgs) Handles Pedal_Button1.DragDrop, Pedal_Button2.DragDrop, Pedal_Button3.DragDrop, Pedal_Button4.DragDrop, Pedal_Button5.DragDrop, Pedal_Button6.DragDrop, Pedal_Button7.DragDrop, Pedal_Button8.DragDrop
+    Private Sub Pedal_Button_dragdrop(ByVal sender As CButtonLib.CButton, ByVal e As System.Windows.Forms.DragEventArgs)
         ' Dropping a pedal back onto its own button does nothing, and the editors are not
         ' refreshed.
         If currentPedal = sender.Tag Then Exit Sub ' no change
@@ -260,7 +260,9 @@ Partial Public Class PBEditorMainForm
 
 
     ' When one of the Togglebuttons is pressed..
-    Private Sub Foot_Banked_Button_Click(ByVal sender As CButtonLib.CButton, ByVal e As System.EventArgs)
+    Private Sub Foot_Banked_Button_Click(ByVal sender As CButtonLib.CButton, ByVal e As System.EventArgs) Handles _
+        Foot_Banked_Button1.Click, Foot_Banked_Button2.Click, Foot_Banked_Button3.Click, Foot_Banked_Button4.Click, Foot_Banked_Button5.Click, Foot_Banked_Button6.Click, Foot_Banked_Button7.Click, Foot_Banked_Button8.Click, _
+        Foot_Banked_Button9.Click, Foot_Banked_Button10.Click, Foot_Banked_Button11.Click, Foot_Banked_Button12.Click, Foot_Banked_Button13.Click, Foot_Banked_Button14.Click, Foot_Banked_Button15.Click, Foot_Banked_Button16.Click
         ' The bank number is rounded, because a decimal numeric value could otherwise push the
         ' slot index off a whole bank.
         Dim Banknumtmp = Foot_Numeric_BankSelect.Value

@@ -71,7 +71,7 @@ Partial Public Class PBEditorMainForm
     ''' map Map_Button_Click last chose; the index is kept in currentMapStep for
     ''' Device_Box_VM_Name_keyup.
     ''' </summary>
-    Private Sub Device_ListBox_VM_SelectedIndexChanged(ByVal sender As System.Windows.Forms.ListBox, ByVal e As System.EventArgs)
+    Private Sub Device_ListBox_VM_SelectedIndexChanged(ByVal sender As System.Windows.Forms.ListBox, ByVal e As System.EventArgs) Handles Device_ListBox_VM.SelectedIndexChanged
         If sender.SelectedIndex < 0 Then sender.SelectedIndex = 0
         If sender.SelectedIndex = currentMapStep Then Exit Sub
         Device_Box_VM_Name.Text = BS_Device(currentDeviceNum).value_map(currentMapNum).unpacked_value_name(sender.SelectedIndex).TrimEnd(trimchars)
@@ -198,7 +198,8 @@ Partial Public Class PBEditorMainForm
     ''' Same scheme for the ten value-map buttons: Tag gives currentMapNum, and update_map_display
     ''' shows that map's steps.
     ''' </summary>
-    Private Sub Map_Button_Click(ByVal sender As CButtonLib.CButton, ByVal e As System.EventArgs)
+    Private Sub Map_Button_Click(ByVal sender As CButtonLib.CButton, ByVal e As System.EventArgs) Handles _
+    Map_Button1.Click, Map_Button2.Click, Map_Button3.Click, Map_Button4.Click, Map_Button5.Click, Map_Button6.Click, Map_Button7.Click, Map_Button8.Click, Map_Button9.Click, Map_Button10.Click
         currentMapNum = CType(sender.Tag, Integer)
         'reset button highlights
         Map_Button1.ColorFillBlend = blend_map_normal

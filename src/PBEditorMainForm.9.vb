@@ -471,16 +471,6 @@ Partial Public Class PBEditorMainForm
 
 #Region "pedal and foot drag_drop"
 
-    Private Sub Pedal_Button_dragenter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Pedal_Button1.DragEnter, Pedal_Button2.DragEnter, Pedal_Button3.DragEnter, Pedal_Button4.DragEnter, Pedal_Button5.DragEnter, Pedal_Button6.DragEnter, Pedal_Button7.DragEnter, Pedal_Button8.DragEnter
-    End Sub
-    Private Sub Pedal_Button_dragleave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Pedal_Button1.DragLeave, Pedal_Button2.DragLeave, Pedal_Button3.DragLeave, Pedal_Button4.DragLeave, Pedal_Button5.DragLeave, Pedal_Button6.DragLeave, Pedal_Button7.DragLeave, Pedal_Button8.DragLeave
-    End Sub
-    Private Sub Pedal_Button_mousedown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Pedal_Button1.MouseDown, Pedal_Button2.MouseDown, Pedal_Button3.MouseDown, Pedal_Button4.MouseDown, Pedal_Button5.MouseDown, Pedal_Button6.MouseDown, Pedal_Button7.MouseDown, Pedal_Button8.MouseDown
-    End Sub
-
-    Private Sub Pedal_Button_dragdrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Pedal_Button1.DragDrop, Pedal_Button2.DragDrop, Pedal_Button3.DragDrop, Pedal_Button4.DragDrop, Pedal_Button5.DragDrop, Pedal_Button6.DragDrop, Pedal_Button7.DragDrop, Pedal_Button8.DragDrop
-    End Sub
-
 
     ''' <summary>
     ''' Hides the footswitch overlay label once neither the on-value nor the off-value box has

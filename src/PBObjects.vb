@@ -846,7 +846,7 @@ Module PBObjects
                     ' with enable in bit 7 and event type in bits 4 to 6. Byte +1 is not read.
                     part = bs.read(HexToDec("0020") + (HexToDec("92") * x) + 16 + (z * 4) + 3)
                     patch(x).patch_action(z).enabled = CByte((part And HexToDec("80")) >> 7)
-                    patch(x).patch_action(z).bankstick = CByte(part And HexToDec("07") - 1)
+                    patch(x).patch_action(z).bankstick = CByte((part And HexToDec("07")) - 1)
                     patch(x).patch_action(z).event_type = CType((part And HexToDec("70")) >> 4, Event_type)
                     patch(x).patch_action(z).event_entry = bs.read(HexToDec("0020") + (HexToDec("92") * x) + 16 + (z * 4) + 0)
                     patch(x).patch_action(z).value = bs.read(HexToDec("0020") + (HexToDec("92") * x) + 16 + (z * 4) + 2)
@@ -924,7 +924,7 @@ Module PBObjects
                     pedal(x).midi_setting(y).low_value = bs.read(HexToDec("7000") + (x * HexToDec("200")) + (y * 4) + 1)
                     pedal(x).midi_setting(y).high_value = bs.read(HexToDec("7000") + (x * HexToDec("200")) + (y * 4) + 2)
                     action = bs.read(HexToDec("7000") + (x * HexToDec("200")) + (y * 4) + 3)
-                    pedal(x).midi_setting(y).bankstick = CByte(action And HexToDec("07") - 1)
+                    pedal(x).midi_setting(y).bankstick = CByte((action And HexToDec("07")) - 1)
                     pedal(x).midi_setting(y).event_type = CType((action And HexToDec("70")) >> 4, Event_type)
                 Next
                 pedal(x).fixed = bs.read(HexToDec("6ff0") + x)
@@ -1095,7 +1095,6 @@ Module PBObjects
                     ' plus one in the low bits.
                     action = CByte(pedal(x).midi_setting(y).event_type << 4)
                     action = CByte(action Or (pedal(x).midi_setting(y).bankstick + 1))
-                    pedal(x).midi_setting(y).bankstick = CByte((footswitch(y).bankstick = action) And HexToDec("07"))
                     pedal(x).midi_setting(y).event_type = CType((action And HexToDec("70")) >> 4, Event_type)
                     bankstick_file.write(HexToDec("7000") + (x * HexToDec("200")) + (y * 4) + 3, action)
                 Next
