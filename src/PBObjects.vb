@@ -1643,6 +1643,12 @@ Module PBObjects
                 End If
 
             Next x
+            ' The last message has no next message to complete its tail group, so its two bytes
+            ' are unpacked from the three tail bytes here.
+            If state.Current_State = readState.Read_Data And address > 2 Then
+                bs32.write(tmp1, message_byte(0) << 1 Or message_byte(1) >> 6)
+                bs32.write(tmp1 + 1, message_byte(1) << 2 Or message_byte(2) >> 5)
+            End If
 
             Return bs32
 

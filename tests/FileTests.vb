@@ -115,7 +115,7 @@ Public Class FileTests
         f.SaveFileDialog1.FileName = Path("device.rbs")
         Answer(Accept)
         Fire(f.Device_Button_Save, "Click")
-        IO.File.WriteAllBytes(Path("short.rbs"), {&H50, &H9})
+        IO.File.WriteAllBytes(Path("short.rbs"), {})
 
         For Each name In {"device.rbs", "short.rbs"}
             f.OpenFileDialog1.FileName = Path(name)
