@@ -40,7 +40,8 @@ Public Module UI
     End Function
 
     Public Function Run(ByVal form As Object, ByVal name As String, ByVal ParamArray args() As Object) As Object
-        Return form.GetType().GetMethod(name, Flags).Invoke(form, args)
+        Dim types = args.Select(Function(a) a.GetType()).ToArray()
+        Return form.GetType().GetMethod(name, Flags, Nothing, types, Nothing).Invoke(form, args)
     End Function
 
     ''' <summary>Queues the answers for the next modal windows, in the order they will open.</summary>

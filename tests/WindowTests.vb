@@ -15,4 +15,44 @@ Public Class WindowTests
         Assert.AreEqual("MIDI Send for Static Button 1", f.Foot_GroupBox_MIDI.Text)
         Assert.AreEqual("Pedal 1" & vbCrLf & "Dynamic", f.Pedal_Button1.Text)
     End Sub
+
+    <Test>
+    Public Sub SettingsDialogHidesTabsAndCountsControls()
+        Answer(Sub(w)
+                   Dim d = DirectCast(w, PBEditor2.Settings_Dialog)
+                   d.ShowFoot_CheckBox.Checked = False
+                   d.Num_Pedal_NumericUpDown.Value = 2
+                   d.OK_Button.PerformClick()
+               End Sub)
+        Fire(f.Top_Logo, "Click")
+        Assert.AreEqual(5, f.TabControl1.TabCount)
+        Assert.IsFalse(f.TabControl1.TabPages.Contains(f.TabMasterFootswitch))
+        Assert.AreEqual({False, 2}, {Settings.FootTab_visible, Settings.Num_Pedals})
+        Assert.IsFalse(f.Pedal_Button3.Visible)
+    End Sub
+
+    <Test>
+    Public Sub RelayDialogEditsOrResetsTheRelays()
+        Dim relay = Function(i As Integer) State(f, "BS_Master").relay(i)
+        Answer(Sub(w)
+                   Assert.AreEqual("Relay 2", PBEditor2.EEPROM_Dialog.textboxes(1, 0).Text)
+                   PBEditor2.EEPROM_Dialog.textboxes(1, 0).Text = "Fog"
+                   PBEditor2.EEPROM_Dialog.checkboxes(1).Checked = True
+                   w.AcceptButton.PerformClick()
+               End Sub)
+        Run(f, "open_eeprom_dialog")
+        Assert.AreEqual({"Fog", "1"}, {relay(1).name, CStr(relay(1).is_invert_state_display)})
+
+        Answer(Sub(w) DirectCast(w, PBEditor2.EEPROM_Dialog).Reset_Button.PerformClick())
+        Run(f, "open_eeprom_dialog")
+        Assert.AreEqual("Relay 2", relay(1).name.TrimEnd())
+    End Sub
+
+    <Test>
+    Public Sub VersionLabelOpensTheAboutBox()
+        Fire(f.version_label, "Click")
+        Assert.IsTrue(PBEditor2.My.Forms.AboutBox1.Visible)
+        StringAssert.Contains("PBEditor2", PBEditor2.My.Forms.AboutBox1.Text)
+        PBEditor2.My.Forms.AboutBox1.Close()
+    End Sub
 End Class
