@@ -335,9 +335,8 @@ Partial Public Class PBEditorMainForm
 
         'set foot positions from settings file if any are set
         If My.Settings.FootSwitch_Positions = "" Then
-            ' Arrays are reference types, so after this line both names refer to the same array
-            ' and changing one changes the other.
-            Foot_Locations = Foot_Default_Locations
+            ' A copy, so that moving a button leaves the defaults that a reset goes back to.
+            Foot_Locations = Foot_Default_Locations.Clone()
         Else
             Dim positions() As String
             Dim point() As String

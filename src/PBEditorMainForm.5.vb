@@ -47,7 +47,7 @@ Partial Public Class PBEditorMainForm
         Device_Box_PC_Name.Text = BS_Device(currentDeviceNum).prog_change(currentProgramChange).name.TrimEnd(trimchars)
         Device_Box_CC_Name.Text = BS_Device(currentDeviceNum).cc_change(currentControlChange).name.TrimEnd(trimchars)
         'update the name box of the currently selected event
-        Device_Combo_Handler.SelectedIndex = BS_Device(currentDeviceNum).cc_change(currentControlChange).handler
+        Device_Combo_Handler.SelectedIndex = BS_Device(currentDeviceNum).cc_change(currentControlChange).handler - 1
         ' Map_Button1 is passed as the sender, so the mapping view is rebuilt as if its first
         ' button had been pressed.
         Map_Button_Click(Map_Button1, New System.EventArgs)

@@ -386,8 +386,8 @@ Partial Public Class PBEditorMainForm
         Foot_ComboBox_Event.SelectedIndex = BS_Master.footswitch(currentFootSwitch).entry
         update_pedal_event_combobox()
 
-        ' Pedal_Patch_ListBox is re-selected from the current pedal setting's stored entry number.
-        Pedal_Patch_ListBox.SelectedIndex = BS_Master.pedal(currentPedal).midi_setting(currentPedalPatch).entry
+        ' The pedal event combobox is re-selected from the current pedal setting's stored entry.
+        Pedal_Patch_ComboBox_Event.SelectedIndex = BS_Master.pedal(currentPedal).midi_setting(currentPedalPatch).entry
 
         update_master_event_combobox()
         ' The patch action's event_entry likewise becomes the index in Patch_ComboBox_entry.
@@ -569,8 +569,8 @@ Partial Public Class PBEditorMainForm
         Foot_ComboBox_Event.SelectedIndex = BS_Master.footswitch(currentFootSwitch).entry
         update_pedal_event_combobox()
 
-        ' The pedal list index is the stored entry of the pedal setting being edited.
-        Pedal_Patch_ListBox.SelectedIndex = BS_Master.pedal(currentPedal).midi_setting(currentPedalPatch).entry
+        ' The pedal event index is the stored entry of the pedal setting being edited.
+        Pedal_Patch_ComboBox_Event.SelectedIndex = BS_Master.pedal(currentPedal).midi_setting(currentPedalPatch).entry
 
         update_master_event_combobox()
         Patch_ComboBox_entry.SelectedIndex = BS_Master.patch(currentPatch).patch_action(currentPatchStep).event_entry
