@@ -42,6 +42,18 @@ Public Class MidiTests
     End Sub
 
     <Test>
+    Public Sub DeviceBankUploadsFromTheDeviceTab()
+        Connect(True)
+        Fire(f.Device_ButtonA3, "Click")
+        f.TabControl1.SelectedTab = f.TabDevice
+        Assert.AreSame(f.DeviceSettings_Tab, f.MIDI_GroupBox.Parent)
+        Fire(f.Master_Send_Button, "Click")
+        Assert.AreEqual("Complete", Note())
+        ' The third device goes out as bankstick 3, in the high nibble of the command byte.
+        Assert.That(sent.ToString(), Does.StartWith("F0 00 00 7E 40 00 32 40 00"))
+    End Sub
+
+    <Test>
     Public Sub UploadStopsOnUnitErrorOrUserCancel()
         Connect(True)
         ' Without its input listening, the unit's acknowledgements never arrive.
