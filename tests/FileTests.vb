@@ -75,6 +75,7 @@ Public Class FileTests
     Public Sub MasterBankRoundTripsAsRbsAndSyx()
         For Each name In {"master.rbs", "master.syx"}
             f.Master_NameBox.Text = "Stage " & name
+            f.Master_ChannelBox.Value = 12
             Key(f.Master_NameBox, "KeyUp", Keys.E)
             f.SaveFileDialog1.FileName = Path(name)
             Answer(Accept)
@@ -85,7 +86,7 @@ Public Class FileTests
             f.OpenFileDialog1.FileName = Path(name)
             Answer(No, Accept)
             Fire(f.Button_Load, "Click")
-            Assert.AreEqual("Stage " & name, f.Master_NameBox.Text)
+            Assert.AreEqual({"Stage " & name, "12"}, {f.Master_NameBox.Text, CStr(f.Master_ChannelBox.Value)})
         Next
     End Sub
 

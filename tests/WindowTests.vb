@@ -43,6 +43,13 @@ Public Class WindowTests
         Run(f, "open_eeprom_dialog")
         Assert.AreEqual({"Fog", "1"}, {relay(1).name, CStr(relay(1).is_invert_state_display)})
 
+        Answer(Sub(w)
+                   PBEditor2.EEPROM_Dialog.textboxes(1, 0).Text = "Haze"
+                   w.DialogResult = DialogResult.Cancel
+               End Sub)
+        Run(f, "open_eeprom_dialog")
+        Assert.AreEqual("Fog", relay(1).name)
+
         Answer(Sub(w) DirectCast(w, PBEditor2.EEPROM_Dialog).Reset_Button.PerformClick())
         Run(f, "open_eeprom_dialog")
         Assert.AreEqual("Relay 2", relay(1).name.TrimEnd())
