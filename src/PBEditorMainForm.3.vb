@@ -70,6 +70,15 @@ Partial Public Class PBEditorMainForm
         ' This call is required by the designer.
         InitializeComponent()
 
+        ' Mono's NumericUpDown raises neither KeyUp for keys typed in its edit box nor Click for
+        ' its arrows, so both are passed on from its inner controls, as on .NET.
+        For Each box As NumericUpDown In New NumericUpDown() {Master_ChannelBox, Patch_Numeric_high, Pedal_Patch_Numeric_MinValue, Pedal_Patch_Numeric_MaxValue, Foot_Numeric_OnValue, Foot_Numeric_OffValue, Device_Box_Channel}
+            For Each part As Control In box.Controls
+                AddHandler part.KeyUp, Sub(s As Object, e As KeyEventArgs) GetType(Control).GetMethod("OnKeyUp", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(box, New Object() {e})
+                AddHandler part.Click, Sub(s As Object, e As EventArgs) InvokeOnClick(box, e)
+            Next
+        Next
+
         ' Set after InitializeComponent, because the designer controls only exist once it has run.
         TabControl1.SelectedIndex = 0
         Device_TabControl.SelectedIndex = 0

@@ -36,6 +36,7 @@ Partial Public Class PBEditorMainForm
         ' redraws the master view.
         BS_Master.patch(currentPatch).patch_action(currentPatchStep) = Copied_MIDI_Settings.toPatchAction()
         update_master_selection()
+        update_PatchStep_ListBox()
     End Sub
     Private Sub PedalPatch_Button_Paste_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Pedal_Button_Paste.Click
         If IsNothing(Copied_MIDI_Settings) Then Exit Sub
@@ -206,6 +207,7 @@ Partial Public Class PBEditorMainForm
             BS_Master.patch(currentPatch).patch_action(currentPatchStep + 1) = temp_patchstep
             PatchStep_ListBox.SelectedIndex = currentPatchStep + 1
         End If
+        update_PatchStep_ListBox()
     End Sub
     Private Sub Pedal_Button_Pup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Pedal_Button_Pdown.Click, Pedal_Button_Pup.Click
         ' Pedal settings run 0 to 127 and are listed per patch in Pedal_Patch_ListBox. This swap

@@ -30,9 +30,11 @@ Public Class PatchTests
         Dim sendWas = Master.patch(2).patch_action(0).enabled
         Fire(f.Patch_Button_enabled, "Click")
         Assert.AreNotEqual(sendWas, Master.patch(2).patch_action(0).enabled)
+        Dim rows = {f.PatchStep_ListBox.Items(1), f.PatchStep_ListBox.Items(0)}
         Fire(f.PatchStep_Button_Pdown, "Click")
         Assert.AreEqual(1, f.PatchStep_ListBox.SelectedIndex)
         Assert.AreNotEqual(sendWas, Master.patch(2).patch_action(1).enabled)
+        Assert.AreEqual(rows, {f.PatchStep_ListBox.Items(0), f.PatchStep_ListBox.Items(1)})
 
         ' A relay button cycles: on, then off, then not changed.
         Dim states As New List(Of String)

@@ -17,6 +17,13 @@ Public Class WindowTests
     End Sub
 
     <Test>
+    Public Sub TypingInANumericBoxStoresItsValue()
+        f.Master_ChannelBox.Value = 7
+        Key(f.Master_ChannelBox.Controls.OfType(Of TextBox)().First(), "KeyUp", Keys.D7)
+        Assert.AreEqual(6, Master.channel)
+    End Sub
+
+    <Test>
     Public Sub SettingsDialogHidesTabsAndCountsControls()
         Answer(Sub(w)
                    Dim d = DirectCast(w, PBEditor2.Settings_Dialog)
@@ -29,6 +36,18 @@ Public Class WindowTests
         Assert.IsFalse(f.TabControl1.TabPages.Contains(f.TabMasterFootswitch))
         Assert.AreEqual({False, 2}, {Settings.FootTab_visible, Settings.Num_Pedals})
         Assert.IsFalse(f.Pedal_Button3.Visible)
+    End Sub
+
+    <Test>
+    Public Sub SavedSettingsKeepThoseNotChanged()
+        ' As on a first start: no user.config yet, so every setting holds its default.
+        Dim store = Type.GetType("System.Configuration.CustomizableFileSettingsProvider, System")
+        IO.File.Delete(store.GetProperty("UserLocalFullPath", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing))
+        Settings.Reload()
+        Settings.picID = 3
+        Settings.Save()
+        Settings.Reload()
+        Assert.AreEqual({"8", "3"}, {Settings.Num_Static_FootSwitches, CStr(Settings.picID)})
     End Sub
 
     <Test>
