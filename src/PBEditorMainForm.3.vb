@@ -71,10 +71,14 @@ Partial Public Class PBEditorMainForm
         InitializeComponent()
 
         ' Mono's NumericUpDown raises neither KeyUp for keys typed in its edit box nor Click for
-        ' its arrows, so both are passed on from its inner controls, as on .NET.
+        ' its arrows, so both are passed on from its inner controls, as on .NET. Before KeyUp the
+        ' box parses its text, since Mono's Value would otherwise keep the first digit typed.
         For Each box As NumericUpDown In New NumericUpDown() {Master_ChannelBox, Patch_Numeric_high, Pedal_Patch_Numeric_MinValue, Pedal_Patch_Numeric_MaxValue, Foot_Numeric_OnValue, Foot_Numeric_OffValue, Device_Box_Channel}
             For Each part As Control In box.Controls
-                AddHandler part.KeyUp, Sub(s As Object, e As KeyEventArgs) GetType(Control).GetMethod("OnKeyUp", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(box, New Object() {e})
+                AddHandler part.KeyUp, Sub(s As Object, e As KeyEventArgs)
+                                           GetType(NumericUpDown).GetMethod("ParseEditText", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(box, Nothing)
+                                           GetType(Control).GetMethod("OnKeyUp", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(box, New Object() {e})
+                                       End Sub
                 AddHandler part.Click, Sub(s As Object, e As EventArgs) InvokeOnClick(box, e)
             Next
         Next

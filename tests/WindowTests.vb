@@ -18,9 +18,12 @@ Public Class WindowTests
 
     <Test>
     Public Sub TypingInANumericBoxStoresItsValue()
-        f.Master_ChannelBox.Value = 7
-        Key(f.Master_ChannelBox.Controls.OfType(Of TextBox)().First(), "KeyUp", Keys.D7)
-        Assert.AreEqual(6, Master.channel)
+        Dim edit = f.Master_ChannelBox.Controls.OfType(Of TextBox)().First()
+        edit.Text = "1"
+        Key(edit, "KeyUp", Keys.D1)
+        edit.Text = "12"
+        Key(edit, "KeyUp", Keys.D2)
+        Assert.AreEqual(11, Master.channel)
     End Sub
 
     <Test>
