@@ -356,6 +356,7 @@ Partial Public Class PBEditorMainForm
                 If num_devices > 7 Then num_devices = 7
             Else 'version is incorrect
                 MsgBox("file is too old, can not load", vbExclamation)
+                bytein.Close()
                 Exit Sub
             End If
 
@@ -429,9 +430,9 @@ Partial Public Class PBEditorMainForm
 
         If dataoutsize > 0 Then
             reader.Read(dataout, 0, dataoutsize)
-            reader.Close()
 
         End If
+        reader.Close()
 
         datain32 = New PBObjects.bankstick32
         Dim newsysexfile As New sysex_file

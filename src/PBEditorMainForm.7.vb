@@ -295,9 +295,10 @@ Partial Public Class PBEditorMainForm
                     ' entries 0 to 3, and bank 1 fills 24 to 27 with entries 4 to 7. index keeps
                     ' counting across banks.
                     footswitch = 16 + My.Settings.Num_Banked_FootSwitches * bank + x
-                    ' Leaves the handler as soon as an index passes the last footswitch (143), so
-                    ' no later positions or banks are filled.
-                    If footswitch > 143 Then Exit Sub
+                    ' Leaves the bank as soon as an index passes the last footswitch (143), so no
+                    ' later positions are filled; later banks lie further past it and are left the
+                    ' same way, and the event list below is still refreshed.
+                    If footswitch > 143 Then Exit For
                     BS_Master.footswitch(footswitch).entry = index
                     BS_Master.footswitch(footswitch).bankstick = bankstick
                     BS_Master.footswitch(footswitch).event_type = Event_type.STAT_PROGRAM

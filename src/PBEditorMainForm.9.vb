@@ -22,10 +22,10 @@ Partial Public Class PBEditorMainForm
     ''' map button's click handler is then run again and the moved entry is reselected.
     ''' </summary>
     Private Sub Button_Valuemap_move_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Valuemap_Up.Click, Button_Valuemap_Down.Click
-        ' Stays 0 when neither branch runs, such as "up" at step 0, so the list selection then
-        ' goes to step 0.
+        ' Stays at the current step when neither branch runs, such as "up" at step 0 or "down"
+        ' at step 127, so the selection then stays put.
         Dim new_currentstep As Integer
-        new_currentstep = 0
+        new_currentstep = currentMapStep
 
         ' The sender is late-bound and its Tag string picks the direction; the step bounds keep
         ' the neighbour index inside 0 to 127.
@@ -167,7 +167,8 @@ Partial Public Class PBEditorMainForm
 
     ''' <summary>
     ''' Loads the name, ON label, OFF label and invert flag of all eight relays into the dialog's
-    ''' default instance, with the trim characters stripped from the ends. On Cancel the relays are
+    ''' shared arrays, which point at the new dialog's controls, with the trim characters stripped
+    ''' from the ends. On Cancel the relays are
     ''' left unchanged. After OK, either all eight relays are rebuilt fresh or the edited texts are
     ''' copied back.
     ''' </summary>

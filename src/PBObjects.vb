@@ -715,8 +715,8 @@ Module PBObjects
             ReDim byte_array(CInt(x - 1))
             If x > 0 Then
                 file_stream.Read(byte_array, 0, CInt(x))
-                file_stream.Close()
             End If
+            file_stream.Close()
 
             If file_info.Extension = ".rbs" Then
                 bankstick_file.populate_from_byte_array(byte_array)
@@ -1118,15 +1118,16 @@ Module PBObjects
 
             Try
                 If filename.EndsWith(".rbs") Then
-                    ' For an image created by New, data has 32769 slots, so Length - 1 writes the
-                    ' 32768 image bytes. sysex_file.append always keeps one slot past the last
-                    ' byte, so the same count covers the whole dump.
-                    strm.Write(bankstick_file.toByteArray, 0, bankstick_file.toByteArray.Length - 1)
+                    ' The image is the first 32768 (&H8000) bytes, whether the array holds 32769
+                    ' slots (New) or the loaded file's size. sysex_file.append always keeps one
+                    ' slot past the last byte, so Length - 1 covers the whole dump.
+                    strm.Write(bankstick_file.toByteArray, 0, HexToDec("8000"))
                 Else
                     strm.Write(sysex_file.toByteArray, 0, sysex_file.toByteArray.Length - 1)
                 End If
                 strm.Close()
             Catch
+                strm.Close()
                 error_call("Unable to save file")
             End Try
 
@@ -1442,12 +1443,13 @@ Module PBObjects
 
             Try
                 If filename.EndsWith(".rbs") Then
-                    strm.Write(bankstick_file.toByteArray, 0, bankstick_file.toByteArray.Length - 1)
+                    strm.Write(bankstick_file.toByteArray, 0, HexToDec("8000"))
                 Else
                     strm.Write(sysex_file.toByteArray, 0, sysex_file.toByteArray.Length - 1)
                 End If
                 strm.Close()
             Catch
+                strm.Close()
                 error_call("Unable to save file")
             End Try
 

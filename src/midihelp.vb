@@ -163,18 +163,17 @@ Module midihelp
 
             Do While (j < blocks_to_send) And (upload_cancel = False)
 
-                ' Growing the array one slot ahead leaves it one longer than the block: with
-                ' block_size 3 it ends with 4 elements, the last left at zero.
+                ' The array grows one slot per byte, so it ends exactly block_size long.
                 sBuffer = New Byte(0) {}
                 For k As Integer = i To i + block_size - 1
-                    ReDim Preserve sBuffer(k - i + 1)
+                    ReDim Preserve sBuffer(k - i)
                     sBuffer(k - i) = sysexDataToSend(k)
 
                 Next
                 If use_feedback Then
                     ack_watchdog = 0
-                    ' Only another thread clearing wait_for_restart ends this wait; 3000 sleeps of
-                    ' 5 ms is the 15-second timeout in the message.
+                    ' Another thread clearing wait_for_restart ends this wait, or the timeout does;
+                    ' 3000 sleeps of 5 ms is the 15-second timeout in the message.
                     While wait_for_restart
                         Thread.Sleep(5)
                         ack_watchdog += 1
@@ -182,6 +181,7 @@ Module midihelp
                             got_ack = True
                             errortext = "Timeout waiting for upload request (15sec)"
                             upload_cancel = True
+                            wait_for_restart = False
 
                         End If
                     End While
@@ -206,14 +206,15 @@ Module midihelp
                     ' process the previous one.
                     Thread.Sleep(750)
                 End If
+                ' A timeout, unit error or user cancel during the wait stops before this block.
+                If upload_cancel Then Exit Do
                 OutputSysexBuffer = New Sanford.Multimedia.Midi.SysExMessage(sBuffer)
                 OutputSysexBufferSender = New Thread(AddressOf OutputSysexBufferSender_task)
                 OutputSysexBufferSender.IsBackground = True
 
                 OutputSysexBufferSender.Start()
-                ' Subtracts the trailing extra element, so the count grows by exactly block_size
-                ' per block.
-                _Bytes_uploaded += sBuffer.Length - 1
+                ' The count grows by exactly block_size per block.
+                _Bytes_uploaded += sBuffer.Length
                 i += block_size
                 j += 1
             Loop

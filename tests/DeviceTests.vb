@@ -45,6 +45,9 @@ Public Class DeviceTests
         Assert.AreEqual({4, 4}, {Master.footswitch(0).entry, Master.patch(0).patch_action(0).event_entry})
         ' The pedal tab keeps the patch it shows.
         Assert.AreEqual(2, f.Pedal_Patch_ListBox.SelectedIndex)
+        f.Device_ListBox_CC.SelectedIndex = 5
+        Fire(f.Button_Control_Up, "Click")
+        Assert.AreEqual(2, f.Pedal_Patch_ListBox.SelectedIndex)
 
         Choose(f.Patch_ComboBox_BS, 1)
         Answer(Yes)

@@ -73,7 +73,8 @@ Public Class FileTests
 
     <Test>
     Public Sub MasterBankRoundTripsAsRbsAndSyx()
-        For Each name In {"master.rbs", "master.syx"}
+        ' again.rbs is saved from the image that master.rbs loaded.
+        For Each name In {"master.rbs", "again.rbs", "master.syx"}
             f.Master_NameBox.Text = "Stage " & name
             f.Master_ChannelBox.Value = 12
             Key(f.Master_NameBox, "KeyUp", Keys.E)

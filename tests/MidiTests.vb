@@ -67,6 +67,12 @@ Public Class MidiTests
         Fire(f.Master_cancelUpload_Button, "Click")
         Assert.AreEqual("User Cancelled", Note())
         Assert.Less(sent.ToString().Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length, 4)
+
+        ' A unit that never signals its restart times the upload out.
+        Dim uploader As New midihelp.SysexUploader(f.Midi_Out) With {.use_feedback = True}
+        uploader.upload_sysex_byte_array_data({&HF0, 0, &HF7}, 1, 3, True)
+        Pump(Function() Not uploader.uploading, 20)
+        Assert.AreEqual({"Timeout waiting for upload request (15sec)", "False"}, {uploader.errortext, CStr(uploader.uploading)})
     End Sub
 
     <Test>
