@@ -401,11 +401,11 @@ Partial Public Class PBEditorMainForm
         Relay_GroupBox.Visible = My.Settings.Relay_visible
         'is there something in commandline to load
         If My.Application.CommandLineArgs.Count > 0 Then
-            ' The type is decided by the ending, compared case-sensitively, so "song.pbx" loads as
-            ' a project and "SONG.PBX" or an argument with no such ending loads nothing.
-            If My.Application.CommandLineArgs(0).EndsWith(".pbx") Then
+            ' The type is decided by the ending, in any case, so "song.pbx" and "SONG.PBX" load as
+            ' a project and an argument with no such ending loads nothing.
+            If My.Application.CommandLineArgs(0).EndsWith(".pbx", StringComparison.OrdinalIgnoreCase) Then
                 Load_PBX(My.Application.CommandLineArgs(0))
-            ElseIf My.Application.CommandLineArgs(0).EndsWith(".rbs") Or My.Application.CommandLineArgs(0).EndsWith(".syx") Then
+            ElseIf My.Application.CommandLineArgs(0).EndsWith(".rbs", StringComparison.OrdinalIgnoreCase) Or My.Application.CommandLineArgs(0).EndsWith(".syx", StringComparison.OrdinalIgnoreCase) Then
                 ' Both .rbs and .syx files go through the same loader.
                 Load_rbs_syx(My.Application.CommandLineArgs(0))
             End If

@@ -436,11 +436,11 @@ Partial Public Class PBEditorMainForm
 
         datain32 = New PBObjects.bankstick32
         Dim newsysexfile As New sysex_file
-        ' The extension test is exact and case-sensitive. A .syx dump is converted to a bank image
-        ' first. Any other extension leaves datain32 as a new, unpopulated bankstick32.
-        If file.Extension = ".rbs" Then
+        ' The extension test ignores case. A .syx dump is converted to a bank image first. Any
+        ' other extension leaves datain32 as a new, unpopulated bankstick32.
+        If LCase(file.Extension) = ".rbs" Then
             datain32.populate_from_byte_array(dataout)
-        ElseIf file.Extension = ".syx" Then
+        ElseIf LCase(file.Extension) = ".syx" Then
 
             newsysexfile.populate_from_byte_array(dataout)
             datain32 = newsysexfile.toBankstick32

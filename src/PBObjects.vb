@@ -693,8 +693,8 @@ Module PBObjects
 
         ''' <summary>
         ''' Reads the whole file into memory, then builds bankstick_file from it directly for .rbs
-        ''' or by decoding the SysEx for .syx. The extension test is exact and case-sensitive. Any
-        ''' other extension leaves bankstick_file as it was, and the header check still runs on it.
+        ''' or by decoding the SysEx for .syx, in any case. Any other extension leaves bankstick_file
+        ''' as it was, and the header check still runs on it.
         ''' If the open fails, a message is shown and nothing changes.
         ''' </summary>
         Public Sub populate_bankstick_from_file(ByVal filename As String)
@@ -718,9 +718,9 @@ Module PBObjects
             End If
             file_stream.Close()
 
-            If file_info.Extension = ".rbs" Then
+            If LCase(file_info.Extension) = ".rbs" Then
                 bankstick_file.populate_from_byte_array(byte_array)
-            ElseIf file_info.Extension = ".syx" Then
+            ElseIf LCase(file_info.Extension) = ".syx" Then
                 sysex_file.populate_from_byte_array(byte_array)
                 bankstick_file = sysex_file.toBankstick32
             End If
@@ -1106,8 +1106,8 @@ Module PBObjects
 
         ''' <summary>
         ''' Rebuilds the image from the model and encodes it as SysEx with bankstick number 0. It
-        ''' writes the raw image when the name ends in .rbs, and the SysEx form for any other name.
-        ''' FileMode.Create replaces an existing file of that name.
+        ''' writes the raw image when the name ends in .rbs, in any case, and the SysEx form for any
+        ''' other name. FileMode.Create replaces an existing file of that name.
         ''' </summary>
         Public Sub save(ByVal filename As String, ByVal device_id As Integer)
 
@@ -1117,7 +1117,7 @@ Module PBObjects
             Dim strm As New System.IO.FileStream(filename, System.IO.FileMode.Create)
 
             Try
-                If filename.EndsWith(".rbs") Then
+                If filename.EndsWith(".rbs", StringComparison.OrdinalIgnoreCase) Then
                     ' The image is the first 32768 (&H8000) bytes, whether the array holds 32769
                     ' slots (New) or the loaded file's size. sysex_file.append always keeps one
                     ' slot past the last byte, so Length - 1 covers the whole dump.
@@ -1222,9 +1222,9 @@ Module PBObjects
             End If
             file_stream.Close()
 
-            If file_info.Extension = ".rbs" Then
+            If LCase(file_info.Extension) = ".rbs" Then
                 bankstick_file.populate_from_byte_array(byte_array)
-            ElseIf file_info.Extension = ".syx" Then
+            ElseIf LCase(file_info.Extension) = ".syx" Then
                 sysex_file.populate_from_byte_array(byte_array)
                 bankstick_file = sysex_file.toBankstick32
             End If
@@ -1442,7 +1442,7 @@ Module PBObjects
             Dim strm As New System.IO.FileStream(filename, System.IO.FileMode.Create)
 
             Try
-                If filename.EndsWith(".rbs") Then
+                If filename.EndsWith(".rbs", StringComparison.OrdinalIgnoreCase) Then
                     strm.Write(bankstick_file.toByteArray, 0, HexToDec("8000"))
                 Else
                     strm.Write(sysex_file.toByteArray, 0, sysex_file.toByteArray.Length - 1)
