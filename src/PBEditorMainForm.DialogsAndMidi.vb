@@ -10,7 +10,6 @@ Imports System.Drawing.Drawing2D
 Imports Sanford.Multimedia.Midi
 Imports System.Threading
 Imports System.IO
-Imports PBEditor2.editor_helpers
 Imports Sanford.Multimedia
 
 Partial Public Class PBEditorMainForm

@@ -7,9 +7,7 @@
 ' MIDI group box between the master and device pages, and onclose releases both MIDI ports.
 Imports Sanford.Multimedia
 Imports Sanford.Multimedia.Midi
-Imports Sanford.Multimedia.Timers
 Imports System.IO
-Imports PBObjects
 
 Partial Public Class PBEditorMainForm
     Inherits System.Windows.Forms.Form

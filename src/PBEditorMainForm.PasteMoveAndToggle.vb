@@ -15,7 +15,6 @@ Imports System.Drawing.Color
 Imports System.Windows.Forms
 Imports System.Runtime.InteropServices
 Imports PBEditor2.PBObjects
-Imports PBEditor2.PB_Util
 
 Partial Public Class PBEditorMainForm
     Inherits System.Windows.Forms.Form

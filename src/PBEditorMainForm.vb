@@ -7,9 +7,6 @@
 Imports System
 Imports Sanford.Multimedia
 Imports Sanford.Multimedia.Midi
-Imports Sanford.Multimedia.Midi.Messages
-Imports midihelp
-Imports PBObjects
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class PBEditorMainForm
