@@ -208,7 +208,6 @@ Partial Public Class PBEditorMainForm
 
 
         'add some items to combobox views
-        Dim itemindex As Integer
         ' Values 0 to 127, the range of a MIDI data byte.
         For index = 0 To 127
             Patch_ComboBox_entry.Items.Add(index)
@@ -221,13 +220,10 @@ Partial Public Class PBEditorMainForm
         For index = 0 To 19
             ' Twenty cuelists. The items are the cuelist objects themselves, so each list shows
             ' whatever their ToString returns, and list index equals cuelist index.
-            itemindex = Cuelist_ListBox.Items.Add(BS_Master.cuelist(index))
-            itemindex.ToString()
+            Cuelist_ListBox.Items.Add(BS_Master.cuelist(index))
             'update the cuelist selection drop downs
-            itemindex = Master_ActiveCuelist1_Combo.Items.Add(BS_Master.cuelist(index))
-            itemindex.ToString()
-            itemindex = Master_ActiveCuelist2_Combo.Items.Add(BS_Master.cuelist(index))
-            itemindex.ToString()
+            Master_ActiveCuelist1_Combo.Items.Add(BS_Master.cuelist(index))
+            Master_ActiveCuelist2_Combo.Items.Add(BS_Master.cuelist(index))
         Next
         ' The two active cuelist selectors start on different cuelists, 0 and 1.
         Master_ActiveCuelist1_Combo.SelectedIndex = 0

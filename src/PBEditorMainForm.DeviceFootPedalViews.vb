@@ -273,7 +273,6 @@ Partial Public Class PBEditorMainForm
     Private Sub update_pedalswap_buttons()
 
         ' j is left untyped so that it can end up holding either a swap index or the word "None".
-        Dim jprog As Boolean = False
         Dim j
         For j = 0 To 5 Step 1
             ' The first pedal swap whose value equals the current pedal patch wins. If

@@ -278,13 +278,10 @@ Partial Public Class PBEditorMainForm
     ''' replies only while an acknowledgement is awaited.
     ''' </summary>
     Private Sub message_IN(ByVal sender As Object, ByVal e As Sanford.Multimedia.Midi.SysExMessageEventArgs) Handles Midi_In.SysExMessageReceived
-        Dim stadff As String
         Dim i As Integer
         Dim m() As Byte
-        stadff = ""
         ReDim m(0)
         For i = 0 To e.Message.Length - 1
-            stadff = stadff & Hex(e.Message(i)) & " "
             ReDim Preserve m(i + 1)
             m(i) = e.Message(i)
         Next i

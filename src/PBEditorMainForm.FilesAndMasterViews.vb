@@ -253,8 +253,6 @@ Partial Public Class PBEditorMainForm
 
             byteout.Write(BS_Master.bankstick_file.toByteArray, 0, &H7FFF + 1) 'write master
 
-            i = 3
-
             For j = 0 To My.Settings.Num_Devices - 1
                 byteout.Write(BS_Device(j).bankstick_file.toByteArray, 0, &H7FFF + 1)  'write devices
             Next

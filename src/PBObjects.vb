@@ -244,7 +244,6 @@ Module PBObjects
         Sub unpack_map()
             Dim x As Integer
             Dim y As Integer
-            Dim chr As String
             Dim EOM_Max As Byte
 
             x = 0
@@ -260,7 +259,6 @@ Module PBObjects
 
             x = 0
             Do
-                chr = "a"
                 y = 0
                 Do
                     If value_name(y).value = x And unpacked_value_name(x) = "" Then
@@ -643,7 +641,7 @@ Module PBObjects
         Public relay(8) As relay_settings_row
 
         Public Sub New()
-            Dim x, y, z As Object
+            Dim x, y As Object
 
             name = "New Master"
             channel = &HF
@@ -1167,7 +1165,7 @@ Module PBObjects
         ''' well.
         ''' </summary>
         Public Sub New(ByVal bankstick_number)
-            Dim x, y, z As Object
+            Dim x As Object
 
             name = "New Device"
             channel = 0
@@ -1279,7 +1277,6 @@ Module PBObjects
             Dim x, y, z As Object
             Dim chr As Char
             Dim str As String
-            Dim tmp_str As String
 
             channel = bs.read(HexToDec("0004"))
 
@@ -1332,7 +1329,6 @@ Module PBObjects
                 Next
                 ' Builds the sparse view shown for editing from the packed entries just read.
                 Me.value_map(x).unpack_map()
-                tmp_str = Me.value_map(x).unpacked_value_name(0)
             Next
 
 
@@ -1597,7 +1593,7 @@ Module PBObjects
                     ' split into seven bytes with shift_byte(0) the highest, which reverses the
                     ' packing in bankstick32.toSysex.
                     If address = 8 Then
-                        Dim tmps, tmpall As Long
+                        Dim tmps As Long
                         Dim k As Integer
 
                         group_done = True
@@ -1775,9 +1771,7 @@ Module PBObjects
                         chunk = byte_sum
                         chunk += data_line(i)
                         If chunk > 255 Then
-                            Dim z As Object
-                            z = chunk - 256
-                            chunk = z
+                            chunk -= 256
                         End If
                         byte_sum = CByte(chunk And HexToDec("FF"))
                     End If
@@ -1807,9 +1801,7 @@ Module PBObjects
                         chunk = byte_sum
                         chunk += chunk_byte(x)
                         If chunk > 255 Then
-                            Dim z As Object
-                            z = chunk - 256
-                            chunk = z
+                            chunk -= 256
                         End If
                         byte_sum = CByte(chunk And HexToDec("FF"))
 
@@ -1841,9 +1833,7 @@ Module PBObjects
                     chunk = byte_sum
                     chunk += chunk_byte(x)
                     If chunk > 255 Then
-                        Dim z As Object
-                        z = chunk - 256
-                        chunk = z
+                        chunk -= 256
                     End If
                     byte_sum = CByte(chunk And HexToDec("FF"))
                 Next
