@@ -82,9 +82,8 @@ Partial Public Class PBEditorMainForm
         End If
     End Sub
     Private Sub Tab_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabControl1.SelectedIndexChanged
-        ' Despite their names, -18 is added to X and 79 to Y of the page's layout panel.
-        Dim YOffset = -18
-        Dim XOffset = 79
+        Dim XOffset = -18
+        Dim YOffset = 79
         ' The parent checks stop the box from being re-added and repositioned when it is already
         ' on the target page; on any other tab it stays where it was.
         If sender.selectedindex = 0 And MIDI_GroupBox.Parent IsNot Panel2 Then
@@ -92,12 +91,12 @@ Partial Public Class PBEditorMainForm
             ' The send button takes the colour blend of the visible page's save button so it
             ' matches that page.
             Master_Send_Button.ColorFillBlend = Master_Button_Save.ColorFillBlend
-            MIDI_GroupBox.Location = New Point(TableLayoutPanel1.Location.X + YOffset, TableLayoutPanel1.Location.Y + XOffset)
+            MIDI_GroupBox.Location = New Point(TableLayoutPanel1.Location.X + XOffset, TableLayoutPanel1.Location.Y + YOffset)
             MIDI_GroupBox.ForeColor = Color.Yellow
         ElseIf TabControl1.TabPages.Item(sender.selectedindex) Is TabDevice And Not Midi_GroupBox.Parent Is DeviceSettings_Tab Then
             DeviceSettings_Tab.Controls.Add(MIDI_GroupBox)
             Master_Send_Button.ColorFillBlend = Device_Button_Save.ColorFillBlend
-            MIDI_GroupBox.Location = New Point(TableLayoutPanel3.Location.X + YOffset, TableLayoutPanel3.Location.Y + XOffset)
+            MIDI_GroupBox.Location = New Point(TableLayoutPanel3.Location.X + XOffset, TableLayoutPanel3.Location.Y + YOffset)
             MIDI_GroupBox.ForeColor = Color.Blue
         End If
 

@@ -243,9 +243,9 @@ Partial Public Class PBEditorMainForm
         If currentPedal = sender.Tag Then Exit Sub ' no change
         ' Numbers in the message count from 1. Dragging from Tag 1 onto Tag 4 asks "Swap Pedals 2
         ' and Pedal 5?".
-        Dim a = "Swap Pedals " & currentPedal + 1 & " and Pedal " & sender.Tag + 1 & "?"
-        Dim io = MsgBox(a, MsgBoxStyle.YesNo, "Are you sure?")
-        If io = MsgBoxResult.Yes Then
+        Dim question = "Swap Pedals " & currentPedal + 1 & " and Pedal " & sender.Tag + 1 & "?"
+        Dim answer = MsgBox(question, MsgBoxStyle.YesNo, "Are you sure?")
+        If answer = MsgBoxResult.Yes Then
             ' The object taken from the drag data is the source pedal. The source slot receives
             ' the target's pedal, and the target slot receives the dragged one.
             Dim pedal As PBObjects.AIN_pedal = e.Data.GetData(GetType(PBObjects.AIN_pedal))
@@ -397,24 +397,23 @@ Partial Public Class PBEditorMainForm
     End Sub
 
     Private Sub Pedal_Patch_ComboBox_Type_closed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Pedal_Patch_ComboBox_BS.DropDownClosed, Pedal_Patch_ComboBox_Type.DropDownClosed, Pedal_Patch_ComboBox_Event.DropDownClosed
-        Dim tmp1, tmp2, tmp3, tmp5, i As Integer
-        Dim tmp4 As PBObjects.Handler_type
+        Dim bankstick, entry, type_index, map_num, i As Integer
+        Dim handler As PBObjects.Handler_type
 
-        tmp1 = Pedal_Patch_ComboBox_BS.SelectedIndex
-        tmp3 = Pedal_Patch_ComboBox_Type.SelectedIndex
-        tmp2 = Pedal_Patch_ComboBox_Event.SelectedIndex
-        ' tmp1, tmp3 and tmp2 hold the selected bankstick, type and event. The handler of the
-        ' selected event on that device decides whether it has named values.
-        tmp4 = BS_Device(tmp1).cc_change(tmp2).handler
+        bankstick = Pedal_Patch_ComboBox_BS.SelectedIndex
+        type_index = Pedal_Patch_ComboBox_Type.SelectedIndex
+        entry = Pedal_Patch_ComboBox_Event.SelectedIndex
+        ' The handler of the selected event on that device decides whether it has named values.
+        handler = BS_Device(bankstick).cc_change(entry).handler
         ' Handler values of 8 and above map to value_map entries from 0 upward, so handler 10 uses
         ' value map 2.
-        tmp5 = tmp4 - 8
+        map_num = handler - 8
 
         ' For type index 3 with a mapped handler, the maximum is the last named value before the
         ' "EOM" marker. The marker is padded to 16 characters, the same as the names.
-        If tmp3 = 3 And tmp4 >= 8 Then
+        If type_index = 3 And handler >= 8 Then
             For i = 0 To 127
-                If BS_Device(tmp1).value_map(tmp5).unpacked_value_name(i) = "EOM             " Then Exit For
+                If BS_Device(bankstick).value_map(map_num).unpacked_value_name(i) = "EOM             " Then Exit For
             Next
             ' If "EOM" is at index 5, values 0 to 4 are valid and the maximum becomes 4. With no
             ' marker the loop finishes with i = 128, so the maximum is 127.
@@ -450,22 +449,22 @@ Partial Public Class PBEditorMainForm
         ' Only the on and off value numerics show the overlay. Their Tag supplies the label text
         ' that goes in front of the value's name.
         If sender.Equals(Foot_Numeric_OnValue) Or sender.Equals(Foot_Numeric_OffValue) Then
-            Dim tmp1, tmp2, tmp3 As Integer
+            Dim bankstick, entry, type_index As Integer
             Dim value = sender.value
             Dim label As String = sender.tag
-            tmp1 = Foot_ComboBox_BS.SelectedIndex
-            tmp2 = Foot_ComboBox_Event.SelectedIndex
-            tmp3 = Foot_ComboBox_Type.SelectedIndex
+            bankstick = Foot_ComboBox_BS.SelectedIndex
+            entry = Foot_ComboBox_Event.SelectedIndex
+            type_index = Foot_ComboBox_Type.SelectedIndex
             ' Type index 3 shows a named value only when the event's handler is mapped (8 or
             ' above). Type index 7 shows one only for event indexes above 1.
             If Foot_ComboBox_Type.SelectedIndex = 3 Then
-                If BS_Device(tmp1).cc_change(tmp2).handler >= 8 Then
-                    Foot_overlay_display_label.Text = label & get_event_value_string(tmp1, tmp3, tmp2, value).Trim
+                If BS_Device(bankstick).cc_change(entry).handler >= 8 Then
+                    Foot_overlay_display_label.Text = label & get_event_value_string(bankstick, type_index, entry, value).Trim
                     Foot_overlay_display_label.Show()
                 End If
             ElseIf Foot_ComboBox_Type.SelectedIndex = 7 Then
-                If tmp2 > 1 Then
-                    Foot_overlay_display_label.Text = label & get_event_value_string(tmp1, tmp3, tmp2, value).Trim
+                If entry > 1 Then
+                    Foot_overlay_display_label.Text = label & get_event_value_string(bankstick, type_index, entry, value).Trim
                     Foot_overlay_display_label.Show()
                 End If
             End If
@@ -545,14 +544,14 @@ Partial Public Class PBEditorMainForm
                 ' Banks 0 to max_bank inclusive are covered, including the bank being edited.
                 Dim stop_count = max_bank + 1
                 Dim tmp = BS_Master.footswitch(currentFootSwitch)
-                Dim a As Object
+                Dim slot As Object
                 For i = 0 To stop_count - 1
                     ' This uses the same slot formula as Foot_Banked_Button_Click. The whole copy
                     ' stops at the first slot past 143; with 8 per bank and Tag 3, the slots are
                     ' 19, 27, 35 and so on.
-                    a = 16 + (My.Settings.Num_Banked_FootSwitches * i) + currentPHYSICALfootSwitch.Tag
-                    If a > 143 Then Exit Sub
-                    BS_Master.footswitch(a) = tmp
+                    slot = 16 + (My.Settings.Num_Banked_FootSwitches * i) + currentPHYSICALfootSwitch.Tag
+                    If slot > 143 Then Exit Sub
+                    BS_Master.footswitch(slot) = tmp
                 Next
             End If
         End If

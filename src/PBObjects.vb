@@ -777,7 +777,7 @@ Module PBObjects
             Dim offset As Double
             Dim x, y, z As Object
             Dim chr As Char
-            Dim tmp1 As Integer
+            Dim pedalswap_offset As Integer
             Dim tmp_str As String
             Dim action As Byte
             Dim part As Byte
@@ -804,9 +804,9 @@ Module PBObjects
             Next
 
             ' pedal autoadapt
-            tmp1 = 9
+            pedalswap_offset = 9
             For y = 0 To 5
-                pedalswap(y) = bs.read(tmp1 + y)
+                pedalswap(y) = bs.read(pedalswap_offset + y)
                 If pedalswap(y) > 130 Then
                     pedalswap(y) = 130
                 End If
@@ -943,7 +943,7 @@ Module PBObjects
             Dim event_info As Byte
             Dim patch_num As Byte
             Dim relay_action_bits, relay_enabled_bits As Byte
-            Dim tmp As Integer
+            Dim pedalswap_offset As Integer
             Dim cntr As Integer
             Dim relay_num As Integer
 
@@ -964,9 +964,9 @@ Module PBObjects
             Next
 
             ' pedal autoadapt
-            tmp = 9
+            pedalswap_offset = 9
             For y = 0 To 5
-                bankstick_file.write(tmp + y, CByte(pedalswap(y)))
+                bankstick_file.write(pedalswap_offset + y, CByte(pedalswap(y)))
             Next
 
             ' Names are written as exactly 16 bytes: longer text is cut and shorter text is padded
@@ -1527,7 +1527,7 @@ Module PBObjects
             Dim bs32 As New bankstick32
             Dim bit_count As Integer
             Dim shift_byte() As Byte
-            Dim bankstick_num, shift, distance_from_page_start, tmp1 As Integer
+            Dim bankstick_num, shift, distance_from_page_start, write_location As Integer
             Dim group_done As Boolean
             Dim checksum, cnt As Integer
             Dim state As readState
@@ -1543,7 +1543,7 @@ Module PBObjects
             tmp_data = 0
             shift = 0
             bankstick_num = 0
-            tmp1 = 0
+            write_location = 0
             bit_count = 7
             start_shift = 6
             messages_per_bank = HexToDec("40")
@@ -1562,7 +1562,7 @@ Module PBObjects
                     ' read the F0
                     x = read_location
                     read_location = read_location + HexToDec("4A0")
-                    tmp1 = distance_from_page_start
+                    write_location = distance_from_page_start
                     distance_from_page_start = distance_from_page_start + 1024
                     address = 0
                     tmp_data = 0
@@ -1612,11 +1612,11 @@ Module PBObjects
                         Next k
 
                         shift = 0
-                        For i = tmp1 To tmp1 + 6
+                        For i = write_location To write_location + 6
                             bs32.write(i, shift_byte(shift))
                             shift = shift + 1
                         Next
-                        tmp1 = tmp1 + 7
+                        write_location = write_location + 7
                         ' reset the counter to count the number of 8 byte sections in each line
                         address = 0
                     End If
@@ -1644,8 +1644,8 @@ Module PBObjects
             ' The last message has no next message to complete its tail group, so its two bytes
             ' are unpacked from the three tail bytes here.
             If state.Current_State = readState.Read_Data And address > 2 Then
-                bs32.write(tmp1, message_byte(0) << 1 Or message_byte(1) >> 6)
-                bs32.write(tmp1 + 1, message_byte(1) << 2 Or message_byte(2) >> 5)
+                bs32.write(write_location, message_byte(0) << 1 Or message_byte(1) >> 6)
+                bs32.write(write_location + 1, message_byte(1) << 2 Or message_byte(2) >> 5)
             End If
 
             Return bs32
