@@ -188,7 +188,7 @@ Partial Public Class PBEditorMainForm
     Private Sub update_footswitch_event_combobox()
         ' Type 4 lists program change names: a device's names for banksticks 0-6, or the master
         ' patch names when bankstick 7 is chosen.
-        If Foot_ComboBox_Type.SelectedIndex = 4 Then
+        If Foot_ComboBox_Type.SelectedIndex = Event_type.STAT_PROGRAM Then
             ' Items are overwritten in place rather than added, so the combobox must already hold
             ' at least 128 entries.
             If Foot_ComboBox_BS.SelectedIndex < 7 Then
@@ -200,7 +200,7 @@ Partial Public Class PBEditorMainForm
                     Foot_ComboBox_Event.Items(h) = h & ": " & BS_Master.patch(h).name.TrimEnd(trimchars)
                 Next
             End If
-        ElseIf Foot_ComboBox_Type.SelectedIndex = 3 Then
+        ElseIf Foot_ComboBox_Type.SelectedIndex = Event_type.STAT_CONTROL Then
             ' Bankstick 7 has no control change names, so type 3 moves the selection back to
             ' device 0 before reading cc_change.
             If Foot_ComboBox_BS.SelectedIndex = 7 Then Foot_ComboBox_BS.SelectedIndex = 0
@@ -208,7 +208,7 @@ Partial Public Class PBEditorMainForm
                 Foot_ComboBox_Event.Items(h) = h & ": " & BS_Device(Foot_ComboBox_BS.SelectedIndex).cc_change(h).name.TrimEnd(trimchars)
             Next
 
-        ElseIf Foot_ComboBox_Type.SelectedIndex = 7 Then
+        ElseIf Foot_ComboBox_Type.SelectedIndex = Event_type.STAT_SPECIAL Then
             ' Type 7 only works with bankstick 7. Switching from a device also resets the event to
             ' 0, because the old entry number need not be a valid relay entry.
             If Foot_ComboBox_BS.SelectedIndex < 7 Then
@@ -234,7 +234,7 @@ Partial Public Class PBEditorMainForm
             Next
         End If
         ' Types 5 and 6 use no event entry, so the event list is hidden for them.
-        If Foot_ComboBox_Type.SelectedIndex = 5 Or Foot_ComboBox_Type.SelectedIndex = 6 Then
+        If Foot_ComboBox_Type.SelectedIndex = Event_type.STAT_PRESSURE Or Foot_ComboBox_Type.SelectedIndex = Event_type.STAT_PITCH_BEND Then
             Foot_ComboBox_Event.Hide()
         Else
             Foot_ComboBox_Event.Show()
@@ -323,13 +323,13 @@ Partial Public Class PBEditorMainForm
     ''' types 5 and 6 hide the list.
     ''' </summary>
     Private Sub update_pedal_event_combobox()
-        If Pedal_Patch_ComboBox_Type.SelectedIndex = 4 Then
+        If Pedal_Patch_ComboBox_Type.SelectedIndex = Event_type.STAT_PROGRAM Then
             For h = 0 To 127
                 ' The bankstick index is used directly as the BS_Device index, so it must name a
                 ' device with name tables.
                 Pedal_Patch_ComboBox_Event.Items(h) = h & ": " & BS_Device(Pedal_Patch_ComboBox_BS.SelectedIndex).prog_change(h).name.TrimEnd(trimchars)
             Next
-        ElseIf Pedal_Patch_ComboBox_Type.SelectedIndex = 3 Then
+        ElseIf Pedal_Patch_ComboBox_Type.SelectedIndex = Event_type.STAT_CONTROL Then
             For h = 0 To 127
                 Pedal_Patch_ComboBox_Event.Items(h) = h & ": " & BS_Device(Pedal_Patch_ComboBox_BS.SelectedIndex).cc_change(h).name.TrimEnd(trimchars)
             Next
@@ -338,7 +338,7 @@ Partial Public Class PBEditorMainForm
             Pedal_Patch_ComboBox_Event.Items(h) = PBObjects.get_note_name(h)
             Next
         End If
-        If Pedal_Patch_ComboBox_Type.SelectedIndex = 5 Or Pedal_Patch_ComboBox_Type.SelectedIndex = 6 Then
+        If Pedal_Patch_ComboBox_Type.SelectedIndex = Event_type.STAT_PRESSURE Or Pedal_Patch_ComboBox_Type.SelectedIndex = Event_type.STAT_PITCH_BEND Then
             Pedal_Patch_ComboBox_Event.Hide()
         Else
             Pedal_Patch_ComboBox_Event.Show()
@@ -449,7 +449,7 @@ Partial Public Class PBEditorMainForm
     Private Sub save_foot_patch()
         ' With bankstick 7 and type 7, entries above 9 are the "N/A" filler, so the stored entry
         ' falls back to 0, the "Next Cue" step.
-        If Foot_ComboBox_BS.SelectedIndex = 7 And Foot_ComboBox_Type.SelectedIndex = 7 And Foot_ComboBox_Event.SelectedIndex > 9 Then
+        If Foot_ComboBox_BS.SelectedIndex = 7 And Foot_ComboBox_Type.SelectedIndex = Event_type.STAT_SPECIAL And Foot_ComboBox_Event.SelectedIndex > 9 Then
             Foot_ComboBox_Event.SelectedIndex = 0
         End If
         ' The event index is read after the reset above, so the corrected entry is the one saved.

@@ -138,7 +138,7 @@ Partial Public Class PBEditorMainForm
 
                 ' Handlers of 8 and above select value map handler-8, so handler 10 uses map 2;
                 ' this case is tested before ON_OFF_ONLY.
-                Case Is >= 8 'value map
+                Case Is >= Handler_type.USE_MAP_1 'value map
                     i = evnt_value
                     ' Walks down from the value to the nearest named step, so a name covers every
                     ' value up to the next named one. For example, with value 40, blank names at
@@ -146,7 +146,7 @@ Partial Public Class PBEditorMainForm
                     ' which ends the loop. If nothing down to 0 is named, the plain number is
                     ' returned.
                     While Trim(return_val) = ""
-                        return_val = BS_Device(device_num).value_map(BS_Device(device_num).cc_change(evnt).handler - 8).unpacked_value_name(i).TrimEnd(trimchars)
+                        return_val = BS_Device(device_num).value_map(BS_Device(device_num).cc_change(evnt).handler - Handler_type.USE_MAP_1).unpacked_value_name(i).TrimEnd(trimchars)
                         If return_val.TrimEnd(trimchars) = "EOM" Then
                             return_val = "N/A"
                         End If
@@ -624,7 +624,7 @@ Partial Public Class PBEditorMainForm
         For j As Integer = 0 To &H7F
             ' Finds every CC whose handler points at this map, using the same +8 offset as
             ' get_event_value_string.
-            If BS_Device(currentDeviceNum).cc_change(j).handler = currentMapNum + 8 Then
+            If BS_Device(currentDeviceNum).cc_change(j).handler = currentMapNum + Handler_type.USE_MAP_1 Then
                 ' Each match is prefixed with " and ". For example, CCs 7 "Volume" and 11 "Expr"
                 ' give " and Volume (7) and Expr (11)".
                 tempstring = tempstring & " and " & Trim(BS_Device(currentDeviceNum).cc_change(j).name) & " (" & j & ")"

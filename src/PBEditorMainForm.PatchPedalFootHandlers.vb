@@ -41,7 +41,7 @@ Partial Public Class PBEditorMainForm
     ' When you change the Bankstick dropdown...
     Private Sub Patch_ComboBox_BS_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Patch_ComboBox_BS.DropDownClosed, Patch_ComboBox_type.DropDownClosed
         ' (BANKSTICK, BANK STATIC)
-        If (Patch_ComboBox_type.SelectedIndex = 5 Or Patch_ComboBox_type.SelectedIndex = 6) Then Patch_ComboBox_entry.Hide() Else Patch_ComboBox_entry.Show()
+        If (Patch_ComboBox_type.SelectedIndex = Event_type.STAT_PRESSURE Or Patch_ComboBox_type.SelectedIndex = Event_type.STAT_PITCH_BEND) Then Patch_ComboBox_entry.Hide() Else Patch_ComboBox_entry.Show()
         ' Update the Combobox's for allowable ranges to show
         update_master_event_combobox()
         ' Write the new information to the memory buffer
@@ -407,11 +407,11 @@ Partial Public Class PBEditorMainForm
         handler = BS_Device(bankstick).cc_change(entry).handler
         ' Handler values of 8 and above map to value_map entries from 0 upward, so handler 10 uses
         ' value map 2.
-        map_num = handler - 8
+        map_num = handler - Handler_type.USE_MAP_1
 
         ' For type index 3 with a mapped handler, the maximum is the last named value before the
         ' "EOM" marker. The marker is padded to 16 characters, the same as the names.
-        If type_index = 3 And handler >= 8 Then
+        If type_index = Event_type.STAT_CONTROL And handler >= Handler_type.USE_MAP_1 Then
             For i = 0 To 127
                 If BS_Device(bankstick).value_map(map_num).unpacked_value_name(i) = "EOM             " Then Exit For
             Next
@@ -457,12 +457,12 @@ Partial Public Class PBEditorMainForm
             type_index = Foot_ComboBox_Type.SelectedIndex
             ' Type index 3 shows a named value only when the event's handler is mapped (8 or
             ' above). Type index 7 shows one only for event indexes above 1.
-            If Foot_ComboBox_Type.SelectedIndex = 3 Then
-                If BS_Device(bankstick).cc_change(entry).handler >= 8 Then
+            If Foot_ComboBox_Type.SelectedIndex = Event_type.STAT_CONTROL Then
+                If BS_Device(bankstick).cc_change(entry).handler >= Handler_type.USE_MAP_1 Then
                     Foot_overlay_display_label.Text = label & get_event_value_string(bankstick, type_index, entry, value).Trim
                     Foot_overlay_display_label.Show()
                 End If
-            ElseIf Foot_ComboBox_Type.SelectedIndex = 7 Then
+            ElseIf Foot_ComboBox_Type.SelectedIndex = Event_type.STAT_SPECIAL Then
                 If entry > 1 Then
                     Foot_overlay_display_label.Text = label & get_event_value_string(bankstick, type_index, entry, value).Trim
                     Foot_overlay_display_label.Show()

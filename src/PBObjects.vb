@@ -1253,7 +1253,7 @@ Module PBObjects
             typ = CByte(vers_type >> 7)
             version = HexToDec(vers_type And HexToDec("7f"))
 
-            If 0 = typ Then
+            If BS_type = typ Then
                 Select Case version
                     Case HexToDec("22")
                         fill_variables_from_bankstick_v22(bankstick_file)
