@@ -99,7 +99,7 @@ Partial Public Class PBEditorMainForm
         ' it does not shorten text longer than 16.
         BS_Device(currentDeviceNum).prog_change(currentProgramChange).name = Device_Box_PC_Name.Text.PadRight(16)
         ' Only this one row is rewritten, as index, colon and trimmed name, e.g. "5: Clean".
-        Device_ListBox_PC.Items(currentProgramChange) = CStr(currentProgramChange) & ": " & BS_Device(currentDeviceNum).prog_change(currentProgramChange).name.TrimEnd(trimchars)
+        Device_ListBox_PC.Items(currentProgramChange) = currentProgramChange & ": " & BS_Device(currentDeviceNum).prog_change(currentProgramChange).name.TrimEnd(trimchars)
         ' The pedal and master event comboboxes list entry names, so they are rebuilt to show the
         ' renamed entry.
         update_pedal_event_combobox()
@@ -133,7 +133,7 @@ Partial Public Class PBEditorMainForm
         BS_Device(currentDeviceNum).cc_change(currentControlChange).name = Device_Box_CC_Name.Text.PadRight(16)
         ' Handler_type is stored as combobox index + 1; index 0 stores handler 1.
         BS_Device(currentDeviceNum).cc_change(currentControlChange).handler = CType(Device_Combo_Handler.SelectedIndex + 1, Handler_type)
-        Device_ListBox_CC.Items(currentControlChange) = CStr(currentControlChange) & ": " & BS_Device(currentDeviceNum).cc_change(currentControlChange).name.TrimEnd(trimchars)
+        Device_ListBox_CC.Items(currentControlChange) = currentControlChange & ": " & BS_Device(currentDeviceNum).cc_change(currentControlChange).name.TrimEnd(trimchars)
         update_pedal_event_combobox()
         update_master_event_combobox()
         ' As for program changes, the footswitch event list is rebuilt only while Foot_ComboBox_BS
@@ -170,7 +170,7 @@ Partial Public Class PBEditorMainForm
         ' Step names are padded to 16 characters like the other names and trimmed again for the
         ' list row.
         BS_Device(currentDeviceNum).value_map(currentMapNum).unpacked_value_name(currentMapStep) = Device_Box_VM_Name.Text.PadRight(16)
-        Device_ListBox_VM.Items(currentMapStep) = CStr(currentMapStep) & ": " & BS_Device(currentDeviceNum).value_map(currentMapNum).unpacked_value_name(currentMapStep).TrimEnd(trimchars)
+        Device_ListBox_VM.Items(currentMapStep) = currentMapStep & ": " & BS_Device(currentDeviceNum).value_map(currentMapNum).unpacked_value_name(currentMapStep).TrimEnd(trimchars)
         Device_Box_VM_Name.SelectionStart = s
     End Sub
 

@@ -1026,7 +1026,7 @@ Module PBObjects
                 Next
                 For y = 0 To 127
                     ' Only the first byte of each two-byte cue step is written.
-                    bankstick_file.write(HexToDec("4920") + (&H110 * x) + 16 + (2 * y), CByte(cuelist(x).cue(y).patchnum))
+                    bankstick_file.write(HexToDec("4920") + (&H110 * x) + 16 + (2 * y), cuelist(x).cue(y).patchnum)
                 Next
             Next
 
@@ -1069,7 +1069,7 @@ Module PBObjects
                 bankstick_file.write(HexToDec("6900") + (y * 4) + 1, footswitch(y).low_value)
                 bankstick_file.write(HexToDec("6900") + (y * 4) + 2, footswitch(y).high_value)
                 action = CByte(footswitch(y).action << 7)
-                action = CByte(action Or CByte(footswitch(y).event_type << 4))
+                action = CByte(action Or footswitch(y).event_type << 4)
 
                 ' Inverse of the load mapping: bankstick 7 is stored as 0 and bankstick n as n +
                 ' 1. So 0 becomes 1 and 6 becomes 7, all within three bits.
