@@ -1,8 +1,4 @@
-' Holds the designer-declared half of the main editor form: a Dispose override that releases the
-' form's component container, and WithEvents fields for the controls used to edit devices and
-' patches. The fields cover tab pages, list boxes, masked text boxes, combo boxes, labels, group
-' boxes, a file dialog and CButtonLib buttons. Because each field is declared WithEvents, handlers
-' elsewhere in the partial class can attach to its events through Handles clauses.
+' Holds the main editor form's Dispose override, which releases the form's component container.
 #Region "Imports"
 
 Imports System

@@ -105,24 +105,19 @@ Partial Public Class PBEditorMainForm
     ''' </summary>
     Private Const version_string As String = "Version 1.0"
     ''' <summary>
-    ''' Master_BS_Data and Device_BS_Data come from PBObjects; BS_Device is declared without bounds,
-    ''' so it is Nothing until ReDim or an assignment gives it elements, and indexing it before then
-    ''' throws NullReferenceException.
+    ''' Master_BS_Data and Device_BS_Data come from PBObjects; the seven devices sit in BS_Device.
     ''' </summary>
     Dim BS_Master As PBObjects.Master_BS_Data
 
     ''' <summary>
-    ''' With that offset, currentDeviceNum = 1 addresses BS_Device(0) and 3 addresses BS_Device(2);
-    ''' a value of 0 would map to index -1, which throws IndexOutOfRangeException if used as an
-    ''' array index.
+    ''' The BS_Device index of the device being edited, 0 to 6, taken from its button's Tag.
     ''' </summary>
-    Dim currentDeviceNum As Integer 'Value is always one more than it actually is in the array
+    Dim currentDeviceNum As Integer
     Dim currentMapNum As Integer 'is device current map
     ''' <summary>
-    ''' Counting from 1 means the first entry, shown at ListBox SelectedIndex 0, is currentPatch 1;
-    ''' SelectedIndex is -1 when nothing is selected, which under the same offset would give 0.
+    ''' The patch being edited, from 0, as selected in ListBox_Patchs.
     ''' </summary>
-    Dim currentPatch As Integer 'from 1
+    Dim currentPatch As Integer
     ''' <summary>
     ''' These indexes carry no stated base, and each starts at 0, the Integer default, until
     ''' assigned; check how each one is used before assuming it is zero- or one-based.
